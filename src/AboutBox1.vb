@@ -1,0 +1,15 @@
+''' <summary>
+''' About window. It shows the program's title and version from the assembly, and OK closes it.
+''' </summary>
+Public Class AboutBox1
+
+    Private Sub AboutBox1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.Text = "About " & My.Application.Info.Title
+        Label1.Text = My.Application.Info.Title
+        Label2.Text = "Version " & My.Application.Info.Version.ToString()
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Me.Close()
+    End Sub
+End Class
