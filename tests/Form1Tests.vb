@@ -56,6 +56,7 @@ Public Class Form1Tests
         Dim sdBoxes = {form.TextBox2, form.TextBox7, form.TextBox10, form.TextBox13, form.TextBox16}
         Dim countBoxes = {form.TextBox3, form.TextBox6, form.TextBox9, form.TextBox12, form.TextBox15}
         Dim labels = {form.Label5, form.Label8, form.Label12, form.Label16, form.Label20}
+        ' Up and down, so a choice must also disable and relabel what a larger one set.
         For Each n In {5, 2, 4, 1, 3}
             form.ComboBox1.SelectedIndex = n - 1
             For k = 1 To 5
