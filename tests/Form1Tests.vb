@@ -26,9 +26,14 @@ Public Class Form1Tests
     Private ReadOnly form As Hierarchical_Score_Generator.Form1
     Private ReadOnly folder As String
 
+    Private ReadOnly sdBoxes As TextBox()
+    Private ReadOnly countBoxes As TextBox()
+
     Public Sub New(ByVal fixture As Form1Fixture)
         form = fixture.Form
         folder = fixture.Folder
+        sdBoxes = {form.TextBox2, form.TextBox7, form.TextBox10, form.TextBox13, form.TextBox16}
+        countBoxes = {form.TextBox3, form.TextBox6, form.TextBox9, form.TextBox12, form.TextBox15}
     End Sub
 
     <Fact>
@@ -53,8 +58,6 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub NumberOfLevelsEnablesTheLevelsUpToTheChoice()
-        Dim sdBoxes = {form.TextBox2, form.TextBox7, form.TextBox10, form.TextBox13, form.TextBox16}
-        Dim countBoxes = {form.TextBox3, form.TextBox6, form.TextBox9, form.TextBox12, form.TextBox15}
         Dim labels = {form.Label5, form.Label8, form.Label12, form.Label16, form.Label20}
         ' Up and down, so a choice must also disable and relabel what a larger one set.
         For Each n In {5, 2, 4, 1, 3}
@@ -98,7 +101,7 @@ Public Class Form1Tests
     Public Sub GenerateWritesOneRowPerIndividualAndTheGroupMeans(ByVal levels As Integer)
         Dim data = Path.Combine(folder, "scores" & levels & ".dat")
         Fill(levels, "50", data)
-        Assert.Equal(Success, ClickAndAnswer(form.Button3, Sub(box) Press(box, "OK")))
+        Assert.Equal(Success, ClickGenerate())
 
         Dim expected As New List(Of String)
         Dim id = 0
@@ -124,23 +127,23 @@ Public Class Form1Tests
         ' An empty mean stops before any file is written.
         Dim data = Path.Combine(folder, "nomean.dat")
         Fill(2, "", data)
-        Assert.Equal("Error", ClickAndAnswer(form.Button3, Sub(box) Press(box, "OK")))
+        Assert.Equal("Error", ClickGenerate())
         Assert.False(File.Exists(data))
 
         ' A path that cannot be written, here a folder, creates no log beside it.
         data = Path.Combine(folder, "taken.dat")
         Directory.CreateDirectory(data)
         Fill(2, "50", data)
-        Assert.Equal("Error", ClickAndAnswer(form.Button3, Sub(box) Press(box, "OK")))
+        Assert.Equal("Error", ClickGenerate())
         Assert.False(File.Exists(Path.ChangeExtension(data, ".log")))
 
         ' A blank count found after both files are open closes them, so the next run can write.
         data = Path.Combine(folder, "again.dat")
         Fill(2, "50", data)
         form.TextBox6.Text = ""
-        Assert.Equal("Error", ClickAndAnswer(form.Button3, Sub(box) Press(box, "OK")))
+        Assert.Equal("Error", ClickGenerate())
         form.TextBox6.Text = "3"
-        Assert.Equal(Success, ClickAndAnswer(form.Button3, Sub(box) Press(box, "OK")))
+        Assert.Equal(Success, ClickGenerate())
         Assert.Equal(6, File.ReadAllLines(data).Length)
     End Sub
 
@@ -151,8 +154,6 @@ Public Class Form1Tests
 
     ''' <summary>Sets the level count, the mean, every level's SD and count, and the output path.</summary>
     Private Sub Fill(ByVal levels As Integer, ByVal mean As String, ByVal data As String)
-        Dim sdBoxes = {form.TextBox2, form.TextBox7, form.TextBox10, form.TextBox13, form.TextBox16}
-        Dim countBoxes = {form.TextBox3, form.TextBox6, form.TextBox9, form.TextBox12, form.TextBox15}
         form.ComboBox1.Text = levels.ToString()
         form.TextBox1.Text = mean
         For k = 0 To 4
@@ -197,6 +198,11 @@ Public Class Form1Tests
         button.PerformClick()
         timer.Dispose()
         Return caption
+    End Function
+
+    ''' <summary>Clicks Generate! and OK on the message it shows; returns the message's caption.</summary>
+    Private Function ClickGenerate() As String
+        Return ClickAndAnswer(form.Button3, Sub(box) Press(box, "OK"))
     End Function
 
     Private Shared Sub Press(ByVal window As Form, ByVal text As String)
