@@ -9,7 +9,7 @@ Public Class Form1
     Dim GMean As Single
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-
+        Randomize()
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
@@ -165,7 +165,7 @@ Public Class Form1
             ' fails here and no log is created.
             FileOpen(1, TextBox17.Text, OpenMode.Output)
             Dim filenameNoExtension = System.IO.Path.GetFileNameWithoutExtension(TextBox17.Text)
-            Dim filenameDir = System.IO.Path.GetDirectoryName(TextBox17.Text)
+            Dim filenameDir = System.IO.Path.GetDirectoryName(System.IO.Path.GetFullPath(TextBox17.Text))
             ' The log shares the data file's folder and base name, so scores.dat gives scores.log.
             slog = filenameDir & "\" & filenameNoExtension & ".log"
             FileOpen(2, slog, OpenMode.Output)

@@ -37,14 +37,20 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub StartOpensForm1WithOnlyLevel1Enabled()
+    Public Sub StartOpensForm1WithOnlyLevel1EnabledAndNewScores()
         Dim app As New Hierarchical_Score_Generator.My.MyApplication
+        ' Put Rnd in a known state: a start that leaves it there repeats the last start's scores.
+        Rnd(-1) : Randomize(7)
+        Dim unseeded = Rnd()
+        Rnd(-1) : Randomize(7)
+        Dim drawn As Single
         Dim started As Hierarchical_Score_Generator.Form1 = Nothing
         Dim label As String = Nothing
         Dim enabled As List(Of TextBox) = Nothing
         Dim timer As New Timer With {.Interval = 200}
         AddHandler timer.Tick, Sub()
                                    timer.Stop()
+                                   drawn = Rnd()
                                    started = Application.OpenForms.OfType(Of Hierarchical_Score_Generator.Form1)().Single(Function(f) f IsNot form)
                                    label = started.Label5.Text
                                    enabled = started.GroupBox1.Controls.OfType(Of TextBox)().Where(Function(t) t.Enabled).ToList()
@@ -54,6 +60,7 @@ Public Class Form1Tests
         app.Run(New String() {})
         Assert.Equal("# of Individuals", label)
         Assert.Equal({started.TextBox3, started.TextBox2}, enabled)
+        Assert.NotEqual(unseeded, drawn)
     End Sub
 
     <Fact>
