@@ -198,8 +198,8 @@ Public Class Form1
                 ' nTotal is the number of rows the data file receives: counts 3 and 4 give 12.
                 nTotal = nTotal * Ng(i)
             Next i
-            ' A level count outside 1 to 5 matches no case, so both files are created and closed
-            ' empty.
+            ' A level count below 1 matches no case, so both files are created and closed empty.
+            ' Above 5 the loop above has already failed, as Ng has no level 6.
             Select Case NLevels
                 Case 1
                     ReDim A1(Ng(1))
